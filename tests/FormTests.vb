@@ -1,0 +1,102 @@
+Imports Data_Base_Bakup
+
+''' <summary>
+''' The window's jobs, on a FrmBackup_Restore created with New and never shown, so Load and its
+''' expiry check never run. Events are raised on the controls that the Handles clauses name.
+''' </summary>
+Public Class FormTests
+    Inherits InTempDir
+
+    Private ReadOnly frm As New FrmBackup_Restore
+    Private ReadOnly src As String = Path.Combine(work, "src")
+    Private ReadOnly dest As String = Path.Combine(work, "dest")
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(src, "sub"))
+        File.WriteAllText(Path.Combine(src, "a.txt"), "a")
+        File.WriteAllText(Path.Combine(src, "sub", "b.txt"), "b")
+    End Sub
+
+    Private Function Part(ByVal name As String) As Object
+        Return GetType(FrmBackup_Restore).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+    End Function
+
+    Private Shared Sub Raise(ByVal target As Object, ByVal handler As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    Private Sub SelectTab(ByVal index As Integer)
+        Dim tab As TabControl = Part("Main_Tab")
+        Raise(tab, "OnSelected", New TabControlEventArgs(tab.TabPages(index), index, TabControlAction.Selected))
+    End Sub
+
+    Private Function ClickBackup() As Integer
+        Return Answer(Sub() Raise(Part("btnBackup"), "OnClick", EventArgs.Empty))
+    End Function
+
+    <Fact>
+    Public Sub BackupCopiesTheTreeAndCloses()
+        frm.txtBackup_Source_Path.Text = src
+        frm.txtBackup_Dest_Path.Text = dest
+        Part("chk_Bakup_Silent").Checked = True
+        Assert.Equal(0, ClickBackup())
+        Assert.Equal("a", File.ReadAllText(Path.Combine(dest, "a.txt")))
+        Assert.Equal("b", File.ReadAllText(Path.Combine(dest, "sub", "b.txt")))
+        Assert.True(frm.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub BackupWithDateFolderCopiesUnderTheDateFolder()
+        frm.txtBackup_Source_Path.Text = src
+        frm.txtBackup_Dest_Path.Text = dest
+        Part("chk_Bakup_Silent").Checked = True
+        Part("chk_Backup_With_Date_Folder").Checked = True
+        ClickBackup()
+        Dim dateFolder As String = dest & "\" & Now.Date.Day & Now.Date.Month & Now.Date.Year & "\"
+        Assert.True(File.Exists(Path.Combine(dateFolder, "sub", "b.txt")))
+        Assert.False(File.Exists(Path.Combine(dest, "a.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub CancelAtTheOverwritePromptCopiesNothing()
+        Directory.CreateDirectory(dest)
+        frm.txtBackup_Source_Path.Text = src
+        frm.txtBackup_Dest_Path.Text = dest
+        ' The prompt, then "Error copying directory".
+        Assert.Equal(2, ClickBackup())
+        Assert.Empty(Directory.GetFileSystemEntries(dest))
+    End Sub
+
+    <Fact>
+    Public Sub RestoreCopiesTheRestoreSource()
+        SelectTab(FrmBackup_Restore.TAB_Frame.Restore)
+        Assert.Equal("Restore", Part("btnBackup").Text)
+        frm.txtRestore_Source_Path.Text = src
+        frm.txtRestore_Dest_Path.Text = dest
+        Assert.Equal(1, ClickBackup())
+        Assert.True(File.Exists(Path.Combine(dest, "sub", "b.txt")))
+        Assert.True(frm.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub EmptySourceShowsAnErrorAndKeepsTheWindow()
+        frm.txtBackup_Dest_Path.Text = dest
+        Part("chk_Bakup_Silent").Checked = True
+        Assert.Equal(1, ClickBackup())
+        Assert.False(Directory.Exists(dest))
+        Assert.False(frm.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AutoStartTickCopiesQuietlyAndCloses()
+        Directory.CreateDirectory(dest)
+        frm.txtBackup_Source_Path.Text = src
+        frm.txtBackup_Dest_Path.Text = dest
+        Part("chk_Backup_Auto_Start").Checked = True
+        Dim oTimer As Timer = Part("Timer1")
+        oTimer.Enabled = True
+        Assert.Equal(0, Answer(Sub() Raise(oTimer, "OnTick", EventArgs.Empty)))
+        Assert.True(File.Exists(Path.Combine(dest, "sub", "b.txt")))
+        Assert.True(frm.IsDisposed)
+    End Sub
+End Class
