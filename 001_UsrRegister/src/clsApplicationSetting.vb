@@ -38,13 +38,13 @@ Public Class clsApplicationSetting
     ''' The Unicode alias marshals .NET strings as UTF-16 to the W entry points.
     ''' </summary>
     Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" _
-                                                  (ByVal lpApplicationName As String, ByVal lpKeyName As String, _
-                                                  ByVal lpString As String, ByVal lpFileName As String) As Integer
+                                                  (<MarshalAs(UnmanagedType.LPWStr)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpKeyName As String, _
+                                                  <MarshalAs(UnmanagedType.LPWStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpFileName As String) As Integer
 
     Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" _
-                                                  (ByVal lpApplicationName As String, ByVal lpKeyName As String, _
-                                                  ByVal lpDefault As String, ByVal lpReturnedString As String, _
-                                                  ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+                                                  (<MarshalAs(UnmanagedType.LPWStr)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpKeyName As String, _
+                                                  <MarshalAs(UnmanagedType.LPWStr)> ByVal lpDefault As String, ByVal lpReturnedString As String, _
+                                                  ByVal nSize As Integer, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpFileName As String) As Integer
 
     Public Function INIRead(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, ByVal DefaultValue As String) As String
         If INIPath = "" Then
