@@ -240,25 +240,23 @@ Public Class FrmBackup_Restore
         If iTab_Frame = TAB_Frame.Backup Then
             txtBackup_Dest_Path.Text = ""
             txtBackup_Source_Path.Text = ""
-            ' SaveSetting writes to the Visual Basic registry store, not to the settings file that
-            ' Load reads, so that file keeps its values until Save Setting is used.
-            SaveSetting(Application.ProductName, Application.ProductName, "Backup_Source_Path", "")
-            SaveSetting(Application.ProductName, Application.ProductName, "Backup_Destination_Path", "")
+            clsApp.INIWrite("", "Backup Utility", "Backup_Source_Path", "")
+            clsApp.INIWrite("", "Backup Utility", "Backup_Destination_Path", "")
             sMassage = "Clear Backup Setting"
         ElseIf iTab_Frame = TAB_Frame.Restore Then
             txtRestore_Dest_Path.Text = ""
             txtRestore_Source_Path.Text = ""
-            SaveSetting(Application.ProductName, Application.ProductName, "Restore_Source_Path", "")
-            SaveSetting(Application.ProductName, Application.ProductName, "Restore_Destination_Path", "")
+            clsApp.INIWrite("", "Backup Utility", "Restore_Source_Path", "")
+            clsApp.INIWrite("", "Backup Utility", "Restore_Destination_Path", "")
             sMassage = "Clear Restore Setting"
 
         ElseIf iTab_Frame = TAB_Frame.Setting Then
             chk_Backup_Auto_Start.Checked = False
             chk_Backup_With_Date_Folder.Checked = False
             chk_Bakup_Silent.Checked = False
-            SaveSetting(Application.ProductName, Application.ProductName, "Backup_Auto_Start", 0)
-            SaveSetting(Application.ProductName, Application.ProductName, "Backup_With_Date_Folder", 0)
-            SaveSetting(Application.ProductName, Application.ProductName, "Bakup_Silent", 0)
+            clsApp.INIWrite("", "Backup Utility", "Backup_Auto_Start", 0)
+            clsApp.INIWrite("", "Backup Utility", "Backup_With_Date_Folder", 0)
+            clsApp.INIWrite("", "Backup Utility", "Bakup_Silent", 0)
             sMassage = "Clear Setting"
         End If
 
