@@ -30,8 +30,21 @@ Public Class FormTests
         Raise(tab, "OnSelected", New TabControlEventArgs(tab.TabPages(index), index, TabControlAction.Selected))
     End Sub
 
+    Private Function Click(ByVal button As String) As Integer
+        Return Answer(Sub() Raise(Part(button), "OnClick", EventArgs.Empty))
+    End Function
+
     Private Function ClickBackup() As Integer
-        Return Answer(Sub() Raise(Part("btnBackup"), "OnClick", EventArgs.Empty))
+        Return Click("btnBackup")
+    End Function
+
+    Private Shared ReadOnly Keys As String() = {"Backup_Source_Path", "Backup_Destination_Path", "Restore_Source_Path",
+        "Restore_Destination_Path", "Backup_Auto_Start", "Backup_With_Date_Folder", "Bakup_Silent"}
+
+    ''' <summary>The seven settings as Load reads them from the settings file.</summary>
+    Private Shared Function Stored() As String()
+        Dim clsApp As New UsrRegister.clsApplicationSetting
+        Return Keys.Select(Function(k) clsApp.INIRead("", "Backup Utility", k)).ToArray()
     End Function
 
     <Fact>
@@ -98,5 +111,37 @@ Public Class FormTests
         Assert.Equal(0, Answer(Sub() Raise(oTimer, "OnTick", EventArgs.Empty)))
         Assert.True(File.Exists(Path.Combine(dest, "sub", "b.txt")))
         Assert.True(frm.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub SaveSettingStoresTheSevenKeys()
+        frm.txtBackup_Source_Path.Text = src
+        frm.txtBackup_Dest_Path.Text = dest
+        frm.txtRestore_Source_Path.Text = "restore from"
+        frm.txtRestore_Dest_Path.Text = "restore to"
+        Part("chk_Backup_Auto_Start").Checked = True
+        Part("chk_Bakup_Silent").Checked = True
+        Assert.Equal(1, Click("btnSave"))
+        Assert.Equal({src, dest, "restore from", "restore to", "1", "0", "1"}, Stored())
+    End Sub
+
+    <Fact>
+    Public Sub ClearBlanksTheSelectedTabsSettings()
+        Dim clsApp As New UsrRegister.clsApplicationSetting
+        For Each sKey As String In Keys
+            clsApp.INIWrite("", "Backup Utility", sKey, "1")
+        Next
+        frm.txtBackup_Source_Path.Text = src
+        frm.txtBackup_Dest_Path.Text = dest
+        Click("btnClear_Path")
+        Assert.Equal("", frm.txtBackup_Source_Path.Text & frm.txtBackup_Dest_Path.Text)
+        Assert.Equal({"", "", "1", "1", "1", "1", "1"}, Stored())
+
+        Part("chk_Backup_Auto_Start").Checked = True
+        Part("chk_Bakup_Silent").Checked = True
+        SelectTab(FrmBackup_Restore.TAB_Frame.Setting)
+        Click("btnClear_Path")
+        Assert.False(Part("chk_Backup_Auto_Start").Checked OrElse Part("chk_Bakup_Silent").Checked)
+        Assert.Equal({"", "", "1", "1", "0", "0", "0"}, Stored())
     End Sub
 End Class

@@ -27,6 +27,20 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
+    Public Sub SettingsStoreWritesReadsAndDeletes()
+        Dim clsApp As New clsApplicationSetting
+        Dim sIni As String = Path.Combine(work, "settings.ini")
+        clsApp.INIWrite(sIni, "First", "Key", "value")
+        clsApp.INIWrite(sIni, "Second", "Key", "other")
+        Assert.Equal("value", clsApp.INIRead(sIni, "First", "Key"))
+        Assert.Equal("default", clsApp.INIRead(sIni, "First", "Missing", "default"))
+        clsApp.INIDelete(sIni, "First", "Key")
+        Assert.Equal("", clsApp.INIRead(sIni, "First", "Key"))
+        clsApp.INIDelete(sIni, "Second")
+        Assert.Equal("First" & vbNullChar, clsApp.INIRead(sIni))
+    End Sub
+
+    <Fact>
     Public Sub ExpiredInADayFirstCultureBlanksFieldNames()
         Dim oldCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
