@@ -34,10 +34,6 @@ Public Class FormTests
         Return Answer(Sub() Raise(Part(button), "OnClick", EventArgs.Empty))
     End Function
 
-    Private Function ClickBackup() As Integer
-        Return Click("btnBackup")
-    End Function
-
     Private Shared ReadOnly Keys As String() = {"Backup_Source_Path", "Backup_Destination_Path", "Restore_Source_Path",
         "Restore_Destination_Path", "Backup_Auto_Start", "Backup_With_Date_Folder", "Bakup_Silent"}
 
@@ -52,7 +48,7 @@ Public Class FormTests
         frm.txtBackup_Source_Path.Text = src
         frm.txtBackup_Dest_Path.Text = dest
         Part("chk_Bakup_Silent").Checked = True
-        Assert.Equal(0, ClickBackup())
+        Assert.Equal(0, Click("btnBackup"))
         Assert.Equal("a", File.ReadAllText(Path.Combine(dest, "a.txt")))
         Assert.Equal("b", File.ReadAllText(Path.Combine(dest, "sub", "b.txt")))
         Assert.True(frm.IsDisposed)
@@ -64,7 +60,7 @@ Public Class FormTests
         frm.txtBackup_Dest_Path.Text = dest
         Part("chk_Bakup_Silent").Checked = True
         Part("chk_Backup_With_Date_Folder").Checked = True
-        ClickBackup()
+        Click("btnBackup")
         Dim dateFolder As String = dest & "\" & Now.Date.Day & Now.Date.Month & Now.Date.Year & "\"
         Assert.True(File.Exists(Path.Combine(dateFolder, "sub", "b.txt")))
         Assert.False(File.Exists(Path.Combine(dest, "a.txt")))
@@ -76,7 +72,7 @@ Public Class FormTests
         frm.txtBackup_Source_Path.Text = src
         frm.txtBackup_Dest_Path.Text = dest
         ' The prompt, then "Error copying directory".
-        Assert.Equal(2, ClickBackup())
+        Assert.Equal(2, Click("btnBackup"))
         Assert.Empty(Directory.GetFileSystemEntries(dest))
     End Sub
 
@@ -86,7 +82,7 @@ Public Class FormTests
         Assert.Equal("Restore", Part("btnBackup").Text)
         frm.txtRestore_Source_Path.Text = src
         frm.txtRestore_Dest_Path.Text = dest
-        Assert.Equal(1, ClickBackup())
+        Assert.Equal(1, Click("btnBackup"))
         Assert.True(File.Exists(Path.Combine(dest, "sub", "b.txt")))
         Assert.True(frm.IsDisposed)
     End Sub
@@ -95,7 +91,7 @@ Public Class FormTests
     Public Sub EmptySourceShowsAnErrorAndKeepsTheWindow()
         frm.txtBackup_Dest_Path.Text = dest
         Part("chk_Bakup_Silent").Checked = True
-        Assert.Equal(1, ClickBackup())
+        Assert.Equal(1, Click("btnBackup"))
         Assert.False(Directory.Exists(dest))
         Assert.False(frm.IsDisposed)
     End Sub
