@@ -1,8 +1,9 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Runs each test in a new temporary working directory, where clsApplicationSetting puts its
-''' default settings file, and closes the message boxes that the form's jobs open.
+''' Runs each test in a new temporary working directory, which also stands for the user's
+''' application data folder, where clsApplicationSetting puts its default settings file, and
+''' closes the message boxes that the form's jobs open.
 ''' </summary>
 Public MustInherit Class InTempDir
     Implements IDisposable
@@ -12,6 +13,7 @@ Public MustInherit Class InTempDir
 
     Protected Sub New()
         Environment.CurrentDirectory = work
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", work)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -11,7 +11,7 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Public Class clsApplicationSetting
 
-    Public Setting_Folder_Path As String = "C:\Windows\system32\Application Setting"
+    Public Setting_Folder_Path As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Application Setting")
     Public Setting_File_Path As String = "Application_Info.ini"
 
     ''' <summary>
