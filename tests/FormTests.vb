@@ -61,7 +61,7 @@ Public Class FormTests
         Part("chk_Bakup_Silent").Checked = True
         Part("chk_Backup_With_Date_Folder").Checked = True
         Click("btnBackup")
-        Dim dateFolder As String = dest & "\" & Now.Date.Day & Now.Date.Month & Now.Date.Year & "\"
+        Dim dateFolder As String = dest & "\" & Now.ToString("ddMMyyyy") & "\"
         Assert.True(File.Exists(Path.Combine(dateFolder, "sub", "b.txt")))
         Assert.False(File.Exists(Path.Combine(dest, "a.txt")))
     End Sub
@@ -82,6 +82,9 @@ Public Class FormTests
         Assert.Equal("Restore", Part("btnBackup").Text)
         frm.txtRestore_Source_Path.Text = src
         frm.txtRestore_Dest_Path.Text = dest
+        ' The date folder is for backups only.
+        Part("chk_Backup_With_Date_Folder").Checked = True
+        frm.txtBackup_Dest_Path.Text = Path.Combine(work, "backup")
         Assert.Equal(1, Click("btnBackup"))
         Assert.True(File.Exists(Path.Combine(dest, "sub", "b.txt")))
         Assert.True(frm.IsDisposed)
@@ -106,6 +109,17 @@ Public Class FormTests
         oTimer.Enabled = True
         Assert.Equal(0, Answer(Sub() Raise(oTimer, "OnTick", EventArgs.Empty)))
         Assert.True(File.Exists(Path.Combine(dest, "sub", "b.txt")))
+        Assert.True(frm.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AutoStartTickWithMissingSourceShowsTheErrorAndCloses()
+        frm.txtBackup_Source_Path.Text = Path.Combine(work, "missing")
+        frm.txtBackup_Dest_Path.Text = dest
+        Part("chk_Backup_Auto_Start").Checked = True
+        Dim oTimer As Timer = Part("Timer1")
+        oTimer.Enabled = True
+        Assert.Equal(1, Answer(Sub() Raise(oTimer, "OnTick", EventArgs.Empty)))
         Assert.True(frm.IsDisposed)
     End Sub
 

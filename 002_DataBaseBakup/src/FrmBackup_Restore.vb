@@ -71,13 +71,12 @@ Public Class FrmBackup_Restore
     Public Function CopyDirectory(ByVal Src As String, ByVal Dest As String, Optional ByVal bQuiet As Boolean = False) As Boolean
         Dim Entries As String()
         Dim sItem As String
-        ' The date folder is added whenever this option is on and a backup destination is set,
-        ' also on restore. bln_Folder keeps recursive calls from adding it again.
-        If chk_Backup_With_Date_Folder.Checked AndAlso Me.txtBackup_Dest_Path.Text <> "" Then
+        ' The date folder is added when this option is on and Dest is the backup destination,
+        ' so not on restore. bln_Folder keeps recursive calls from adding it again.
+        If chk_Backup_With_Date_Folder.Checked AndAlso Me.txtBackup_Dest_Path.Text <> "" AndAlso Dest = Me.txtBackup_Dest_Path.Text Then
             If Not bln_Folder Then
-                ' Day, month and year are joined without padding, e.g. 5 March 2011 gives
-                ' "532011".
-                Dim date_Folder As String = Now.Date.Day & Now.Date.Month & (Now.Date.Year)
+                ' Day, month and year are padded, e.g. 5 March 2011 gives "05032011".
+                Dim date_Folder As String = Now.Date.ToString("ddMMyyyy")
                 Dest &= "\" & date_Folder & "\"
                 If Not System.IO.Directory.Exists(Dest) Then
                     System.IO.Directory.CreateDirectory(Dest)
@@ -154,6 +153,7 @@ Public Class FrmBackup_Restore
 
     Private Sub btnBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackup.Click
         Dim sFileName As String = String.Empty
+        bln_Folder = False
         ' The action follows the tab last recorded by Main_Tab_Selected; on the Setting tab this
         ' button does nothing.
         If iTab_Frame = TAB_Frame.Backup Then
@@ -271,8 +271,12 @@ Public Class FrmBackup_Restore
         If Timer1.Enabled Then
             Timer1.Enabled = False
             If chk_Backup_Auto_Start.Checked Then
-                ' bQuiet is True, so no overwrite prompt appears; exceptions here are not caught.
-                CopyDirectory(Me.txtBackup_Source_Path.Text, Me.txtBackup_Dest_Path.Text, True)
+                ' bQuiet is True, so no overwrite prompt appears; an error is shown.
+                Try
+                    CopyDirectory(Me.txtBackup_Source_Path.Text, Me.txtBackup_Dest_Path.Text, True)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
             End If
             Me.Close()
         End If
