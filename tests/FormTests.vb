@@ -34,6 +34,14 @@ Public Class FormTests
         Return Answer(Sub() Raise(Part(button), "OnClick", EventArgs.Empty))
     End Function
 
+    ''' <summary>Turns auto start on and raises Timer1's tick; returns how many message boxes it opened.</summary>
+    Private Function AutoStartTick() As Integer
+        Part("chk_Backup_Auto_Start").Checked = True
+        Dim oTimer As Timer = Part("Timer1")
+        oTimer.Enabled = True
+        Return Answer(Sub() Raise(oTimer, "OnTick", EventArgs.Empty))
+    End Function
+
     Private Shared ReadOnly Keys As String() = {"Backup_Source_Path", "Backup_Destination_Path", "Restore_Source_Path",
         "Restore_Destination_Path", "Backup_Auto_Start", "Backup_With_Date_Folder", "Bakup_Silent"}
 
@@ -104,10 +112,7 @@ Public Class FormTests
         Directory.CreateDirectory(dest)
         frm.txtBackup_Source_Path.Text = src
         frm.txtBackup_Dest_Path.Text = dest
-        Part("chk_Backup_Auto_Start").Checked = True
-        Dim oTimer As Timer = Part("Timer1")
-        oTimer.Enabled = True
-        Assert.Equal(0, Answer(Sub() Raise(oTimer, "OnTick", EventArgs.Empty)))
+        Assert.Equal(0, AutoStartTick())
         Assert.True(File.Exists(Path.Combine(dest, "sub", "b.txt")))
         Assert.True(frm.IsDisposed)
     End Sub
@@ -116,10 +121,7 @@ Public Class FormTests
     Public Sub AutoStartTickWithMissingSourceShowsTheErrorAndCloses()
         frm.txtBackup_Source_Path.Text = Path.Combine(work, "missing")
         frm.txtBackup_Dest_Path.Text = dest
-        Part("chk_Backup_Auto_Start").Checked = True
-        Dim oTimer As Timer = Part("Timer1")
-        oTimer.Enabled = True
-        Assert.Equal(1, Answer(Sub() Raise(oTimer, "OnTick", EventArgs.Empty)))
+        Assert.Equal(1, AutoStartTick())
         Assert.True(frm.IsDisposed)
     End Sub
 
