@@ -18,7 +18,7 @@ Public Class FrmBackup_Restore
         End Try
     End Sub
 
-    Private Sub FrmPatch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmBackup_Restore_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' End stops the process at once, so no later Load step or form event runs after this
             ' message.
