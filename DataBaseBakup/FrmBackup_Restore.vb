@@ -190,33 +190,33 @@ Public Class FrmBackup_Restore
     ''' <summary>
     ''' Returns "" when the dialog is cancelled, so Cancel clears the caller's text box.
     ''' </summary>
-    Private Function Open_File_Dailog(ByVal sOld_Path As String) As String
-        Dim sFilePath As String = ""
+    Private Function Open_Folder_Dialog(ByVal sOld_Path As String) As String
+        Dim sFolderPath As String = ""
         Try
             Dim oDLG As FolderBrowserDialog = New FolderBrowserDialog
             oDLG.SelectedPath = sOld_Path
             If oDLG.ShowDialog = DialogResult.OK Then
-                sFilePath = oDLG.SelectedPath
+                sFolderPath = oDLG.SelectedPath
             End If
         Catch ex As Exception
         End Try
-        Return sFilePath
+        Return sFolderPath
     End Function
 
     Private Sub btnBackup_Source_B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackup_Source_B.Click
-        txtBackup_Source_Path.Text = Open_File_Dailog(txtBackup_Source_Path.Text)
+        txtBackup_Source_Path.Text = Open_Folder_Dialog(txtBackup_Source_Path.Text)
     End Sub
 
     Private Sub btnBackup_Dest_B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackup_Dest_B.Click
-        txtBackup_Dest_Path.Text = Open_File_Dailog(txtBackup_Dest_Path.Text)
+        txtBackup_Dest_Path.Text = Open_Folder_Dialog(txtBackup_Dest_Path.Text)
     End Sub
 
     Private Sub btnRestore_Source_B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore_Source_B.Click
-        txtRestore_Source_Path.Text = Open_File_Dailog(txtRestore_Source_Path.Text)
+        txtRestore_Source_Path.Text = Open_Folder_Dialog(txtRestore_Source_Path.Text)
     End Sub
 
     Private Sub btnRestore_Dest_B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore_Dest_B.Click
-        txtRestore_Dest_Path.Text = Open_File_Dailog(txtRestore_Dest_Path.Text)
+        txtRestore_Dest_Path.Text = Open_Folder_Dialog(txtRestore_Dest_Path.Text)
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
