@@ -40,9 +40,9 @@ Public Class FrmBackup_Restore
 
             ' Flags are saved as CheckState numbers; any nonzero value, including 2
             ' (Indeterminate), turns into Checked.
-            Me.chk_Backup_Auto_Start.Checked = clsApp.INIRead("", "Backup Utility", "Backup_Auto_Start", 0)
-            Me.chk_Backup_With_Date_Folder.Checked = clsApp.INIRead("", "Backup Utility", "Backup_With_Date_Folder", 0)
-            Me.chk_Bakup_Silent.Checked = clsApp.INIRead("", "Backup Utility", "Bakup_Silent", 0)
+            Me.chk_Backup_Auto_Start.Checked = clsApp.INIRead("", "Backup Utility", "Backup_Auto_Start", CheckState.Unchecked)
+            Me.chk_Backup_With_Date_Folder.Checked = clsApp.INIRead("", "Backup Utility", "Backup_With_Date_Folder", CheckState.Unchecked)
+            Me.chk_Bakup_Silent.Checked = clsApp.INIRead("", "Backup Utility", "Bakup_Silent", CheckState.Unchecked)
 
             ' The 3000 ms timer gives the automatic backup a three-second delay after the form
             ' appears.
@@ -254,9 +254,9 @@ Public Class FrmBackup_Restore
             chk_Backup_Auto_Start.Checked = False
             chk_Backup_With_Date_Folder.Checked = False
             chk_Bakup_Silent.Checked = False
-            clsApp.INIWrite("", "Backup Utility", "Backup_Auto_Start", 0)
-            clsApp.INIWrite("", "Backup Utility", "Backup_With_Date_Folder", 0)
-            clsApp.INIWrite("", "Backup Utility", "Bakup_Silent", 0)
+            clsApp.INIWrite("", "Backup Utility", "Backup_Auto_Start", CheckState.Unchecked)
+            clsApp.INIWrite("", "Backup Utility", "Backup_With_Date_Folder", CheckState.Unchecked)
+            clsApp.INIWrite("", "Backup Utility", "Bakup_Silent", CheckState.Unchecked)
             sMassage = "Clear Setting"
         End If
 
